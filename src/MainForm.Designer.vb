@@ -105,7 +105,7 @@ Partial Class MainForm
         '
         Me.chkExtendedDesktop.LabelStyle = ComponentFactory.Krypton.Toolkit.LabelStyle.NormalPanel
         Me.chkExtendedDesktop.Location = New System.Drawing.Point(175, 23)
-        Me.chkExtendedDesktop.Name = "chkLikeCounter"
+        Me.chkExtendedDesktop.Name = "chkExtendedDesktop"
         Me.chkExtendedDesktop.PaletteMode = ComponentFactory.Krypton.Toolkit.PaletteMode.SparkleBlue
         Me.chkExtendedDesktop.Size = New System.Drawing.Size(168, 16)
         Me.chkExtendedDesktop.TabIndex = 5

@@ -34,6 +34,8 @@ Private Sub ButtonClickHandler(ByVal sender As ComponentFactory.Krypton.Toolkit.
 End Sub
 
 Private Sub Extras(ByVal sender As ComponentFactory.Krypton.Toolkit.KryptonButton, ByVal e As System.EventArgs) Handles btnExtras.Click
+    Me.Controls("grpExtras").Visible = True
+    Me.Height = Me.MaximumSize.Height
 End Sub
 
 Private Sub ComboboxSelectedindexchangedHandler(ByVal sender As ComponentFactory.Krypton.Toolkit.KryptonComboBox, ByVal e As System.EventArgs) Handles cboDesktop.SelectedIndexChanged
@@ -52,7 +54,8 @@ End Sub
 
 Private Sub MeShown(ByVal sender As ComponentFactory.Krypton.Toolkit.KryptonForm, ByVal e As System.EventArgs) Handles Me.Shown
     If My.Application.CommandLineArgs.Count <> 0 Then
-        My.Computer.FileSystem.CopyFile(My.Application.CommandLineArgs.Item(0), "Backgrounds\Custom\")
+        My.Computer.FileSystem.CopyFile(My.Application.CommandLineArgs.Item(0), "Backgrounds\Custom\" & _
+        My.Computer.FileSystem.GetName(My.Application.CommandLineArgs.Item(0)))
     End If
 End Sub
 
