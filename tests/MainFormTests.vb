@@ -47,7 +47,8 @@ Public Class MainFormTests
             Find(form, "chkExtendedDesktop").Checked = True
             Click(Find(form, "btnApplyDesktop"))
             Dim desktopFile = Path.Combine(Environment.CurrentDirectory, "Microsoft", "Internet Explorer", "Desktop.htt")
-            Dim pages = File.ReadAllText(desktopFile).Split(New String() {"</html>"}, StringSplitOptions.RemoveEmptyEntries)
+            Dim readPages = Function() File.ReadAllText(desktopFile).Split(New String() {"</html>"}, StringSplitOptions.RemoveEmptyEntries)
+            Dim pages = readPages()
             Assert.Equal(Screen.AllScreens.Length, pages.Length)
             For x = 0 To pages.Length - 1
                 Dim bounds = Screen.AllScreens(x).Bounds
@@ -59,8 +60,8 @@ Public Class MainFormTests
             Find(form, "txtQuote").Text = ""
             Find(form, "chkExtendedDesktop").Checked = False
             Click(Find(form, "btnApplyDesktop"))
+            Assert.Equal(Screen.AllScreens.Length, readPages().Length)
             Dim code = File.ReadAllText(desktopFile)
-            Assert.Equal(Screen.AllScreens.Length, code.Split(New String() {"</html>"}, StringSplitOptions.RemoveEmptyEntries).Length)
             Assert.DoesNotContain("Carpe diem", code)
             Assert.DoesNotContain("<br />", code)
         End Using
