@@ -10,23 +10,27 @@ Public Class MainForm
     "\Microsoft\Internet Explorer\Desktop.htt"
     Dim DisplayCfg As Screen = My.Computer.Screen
 
-    Private Declare Function SHChangeNotify Lib "Shell32.dll" ( _
-     ByVal wEventID As Long, _
-     ByVal uFlags As Long, _
-     ByVal dwItem1 As Long, _
-     ByVal dwItem2 As Long _
-    ) As Long
+    Private Declare Sub SHChangeNotify Lib "Shell32.dll" ( _
+     ByVal wEventID As Integer, _
+     ByVal uFlags As Integer, _
+     ByVal dwItem1 As IntPtr, _
+     ByVal dwItem2 As IntPtr _
+    )
 
     Public Sub New()
         InitializeComponent()
     End Sub
 
 Private Sub ButtonClickHandler(ByVal sender As ComponentFactory.Krypton.Toolkit.KryptonButton, ByVal e As System.EventArgs) Handles btnApplyDesktop.Click
+    If Lists Is Nothing Then Exit Sub
     ' A string compared with Nothing counts as empty, so the flag is True only when the quote box
     ' has text.
     GenerateCode((txtQuote.Text <> "") And (txtQuote.Text <> Nothing))
     FlushBuffer()
-    Process.Start("C:\Documents and Settings\Default User\Application Data\Microsoft\Internet Explorer\Quick Launch\Show Desktop.scf")
+    Try
+        Process.Start("C:\Documents and Settings\Default User\Application Data\Microsoft\Internet Explorer\Quick Launch\Show Desktop.scf")
+    Catch ex As System.ComponentModel.Win32Exception
+    End Try
     ' Event &H8000000 reports a change of file associations, which makes the shell refresh.
     SHChangeNotify(&H8000000, 0, 0, 0)
     Me.Focus()
@@ -42,7 +46,7 @@ Private Sub ComboboxSelectedindexchangedHandler(ByVal sender As ComponentFactory
     If sender.SelectedIndex >= 0 Then
         cboCustom.Items.Clear()
         ' The folder is the first word of the chosen item, e.g. "Custom Backgrounds" gives
-        ' Backgrounds\Custom. Apply needs Lists, so an item must be chosen first.
+        ' Backgrounds\Custom. Apply does nothing until an item is chosen.
         Lists = cboDesktop.SelectedItem.ToString.Split(" ")
         For Each foundFile As String In My.Computer.FileSystem.GetFiles( _
         "Backgrounds\" & Lists(0))
@@ -55,7 +59,7 @@ End Sub
 Private Sub MeShown(ByVal sender As ComponentFactory.Krypton.Toolkit.KryptonForm, ByVal e As System.EventArgs) Handles Me.Shown
     If My.Application.CommandLineArgs.Count <> 0 Then
         My.Computer.FileSystem.CopyFile(My.Application.CommandLineArgs.Item(0), "Backgrounds\Custom\" & _
-        My.Computer.FileSystem.GetName(My.Application.CommandLineArgs.Item(0)))
+        My.Computer.FileSystem.GetName(My.Application.CommandLineArgs.Item(0)), True)
     End If
 End Sub
 

@@ -41,12 +41,15 @@ Public Class MainFormTests
     Public Sub ApplyDesktopWritesAPagePerScreenAndReplacesItNextTime()
         Using form = NewForm()
             Find(form, "chkAutoClose").Checked = False
+            Dim desktopFile = Path.Combine(Environment.CurrentDirectory, "Microsoft", "Internet Explorer", "Desktop.htt")
+            Click(Find(form, "btnApplyDesktop"))
+            Assert.False(File.Exists(desktopFile))
+
             Find(form, "cboDesktop").SelectedIndex = 0
             Find(form, "cboCustom").Text = "Hills.jpg"
             Find(form, "txtQuote").Text = "Carpe diem"
             Find(form, "chkExtendedDesktop").Checked = True
             Click(Find(form, "btnApplyDesktop"))
-            Dim desktopFile = Path.Combine(Environment.CurrentDirectory, "Microsoft", "Internet Explorer", "Desktop.htt")
             Dim readPages = Function() File.ReadAllText(desktopFile).Split(New String() {"</html>"}, StringSplitOptions.RemoveEmptyEntries)
             Dim pages = readPages()
             Assert.Equal(Screen.AllScreens.Length, pages.Length)
@@ -59,7 +62,14 @@ Public Class MainFormTests
 
             Find(form, "txtQuote").Text = ""
             Find(form, "chkExtendedDesktop").Checked = False
-            Click(Find(form, "btnApplyDesktop"))
+            ' Without the shell's Show Desktop command Apply still writes the page.
+            Dim showDesktop = "/Documents and Settings/Default User/Application Data/Microsoft/Internet Explorer/Quick Launch/Show Desktop.scf"
+            File.Move(showDesktop, showDesktop & ".away")
+            Try
+                Click(Find(form, "btnApplyDesktop"))
+            Finally
+                File.Move(showDesktop & ".away", showDesktop)
+            End Try
             Assert.Equal(Screen.AllScreens.Length, readPages().Length)
             Dim code = File.ReadAllText(desktopFile)
             Assert.DoesNotContain("Carpe diem", code)
@@ -93,14 +103,15 @@ Public Class MainFormTests
         Dim start As New ProcessStartInfo("mono", "DeskMorph.exe """ & image & """") With {.WorkingDirectory = folder, .UseShellExecute = False}
         start.EnvironmentVariables("appdata") = folder
         start.EnvironmentVariables("MONO_IOMAP") = "all"
+        ' An earlier copy of the same name is replaced.
         Dim copied = Path.Combine(folder, "Backgrounds", "Custom", Path.GetFileName(image))
+        File.WriteAllText(copied, "earlier")
         Using program = Process.Start(start)
             Try
                 Dim waited = Stopwatch.StartNew()
-                While Not File.Exists(copied) AndAlso waited.Elapsed.TotalSeconds < 60 AndAlso Not program.HasExited
+                While File.ReadAllText(copied) <> "image" AndAlso waited.Elapsed.TotalSeconds < 60 AndAlso Not program.HasExited
                     Threading.Thread.Sleep(200)
                 End While
-                Assert.True(File.Exists(copied))
                 Assert.Equal("image", File.ReadAllText(copied))
             Finally
                 If Not program.HasExited Then program.Kill()
