@@ -21,7 +21,7 @@ Public Class MainForm
         InitializeComponent()
     End Sub
 
-Private Sub ButtonClickHandler(ByVal sender As ComponentFactory.Krypton.Toolkit.KryptonButton, ByVal e As System.EventArgs) Handles btnApplyDesktop.Click
+Private Sub ApplyDesktop(ByVal sender As ComponentFactory.Krypton.Toolkit.KryptonButton, ByVal e As System.EventArgs) Handles btnApplyDesktop.Click
     If Lists Is Nothing Then Exit Sub
     ' A string compared with Nothing counts as empty, so the flag is True only when the quote box
     ' has text.
@@ -42,7 +42,7 @@ Private Sub Extras(ByVal sender As ComponentFactory.Krypton.Toolkit.KryptonButto
     Me.Height = Me.MaximumSize.Height
 End Sub
 
-Private Sub ComboboxSelectedindexchangedHandler(ByVal sender As ComponentFactory.Krypton.Toolkit.KryptonComboBox, ByVal e As System.EventArgs) Handles cboDesktop.SelectedIndexChanged
+Private Sub ListBackgrounds(ByVal sender As ComponentFactory.Krypton.Toolkit.KryptonComboBox, ByVal e As System.EventArgs) Handles cboDesktop.SelectedIndexChanged
     If sender.SelectedIndex >= 0 Then
         cboCustom.Items.Clear()
         ' The folder is the first word of the chosen item, e.g. "Custom Backgrounds" gives
