@@ -5,7 +5,7 @@ Public Class MainForm
 
     Dim CodeTemplate As String = "<html><body bgcolor=black link=orange vlink=yellow><font color=lime><center>[quote]<img src=""[image]"" width=""[screenx]"" height=""[screeny]"" style=""position:relative;display:inline;""></img>[optional]</center></body></font></html>"
     Dim Code As String = ""
-    Dim Lists() As String
+    Dim TypeWords() As String
     Dim DesktopFile = My.Application.GetEnvironmentVariable("appdata") & _
     "\Microsoft\Internet Explorer\Desktop.htt"
     Dim DisplayCfg As Screen = My.Computer.Screen
@@ -22,7 +22,7 @@ Public Class MainForm
     End Sub
 
 Private Sub ApplyDesktop(ByVal sender As ComponentFactory.Krypton.Toolkit.KryptonButton, ByVal e As System.EventArgs) Handles btnApplyDesktop.Click
-    If Lists Is Nothing Then Exit Sub
+    If TypeWords Is Nothing Then Exit Sub
     ' A string compared with Nothing counts as empty, so the flag is True only when the quote box
     ' has text.
     GenerateCode((txtQuote.Text <> "") And (txtQuote.Text <> Nothing))
@@ -47,9 +47,9 @@ Private Sub ListBackgrounds(ByVal sender As ComponentFactory.Krypton.Toolkit.Kry
         cboCustom.Items.Clear()
         ' The folder is the first word of the chosen item, e.g. "Custom Backgrounds" gives
         ' Backgrounds\Custom. Apply does nothing until an item is chosen.
-        Lists = cboDesktop.SelectedItem.ToString.Split(" ")
+        TypeWords = cboDesktop.SelectedItem.ToString.Split(" ")
         For Each foundFile As String In My.Computer.FileSystem.GetFiles( _
-        "Backgrounds\" & Lists(0))
+        "Backgrounds\" & TypeWords(0))
             cboCustom.Items.Add(My.Computer.FileSystem.GetName(foundFile))
         Next
         cboCustom.Enabled = True
@@ -80,14 +80,14 @@ Private Sub GenerateCode(ByVal withquote As Boolean)
             ' With a vertical extended desktop, a line break after each image stacks the pages.
             If chkExtendedDesktop.Checked Then
                 Code += CodeTemplate.Replace("[quote]", txtQuote.Text). _
-                Replace("[image]", CurDir() & "\Backgrounds\" & Lists(0) & "\" & _
+                Replace("[image]", CurDir() & "\Backgrounds\" & TypeWords(0) & "\" & _
                                         cboCustom.Text). _
                 Replace("[screenx]", Screen.AllScreens(x).Bounds.Width.ToString). _
                 Replace("[screeny]", Screen.AllScreens(x).Bounds.Height - 50). _
                 Replace("[optional]", "<br />")
             Else
                 Code += CodeTemplate.Replace("[quote]", txtQuote.Text). _
-                Replace("[image]", CurDir() & "\Backgrounds\" & Lists(0) & "\" & _
+                Replace("[image]", CurDir() & "\Backgrounds\" & TypeWords(0) & "\" & _
                                         cboCustom.Text). _
                 Replace("[screenx]", Screen.AllScreens(x).Bounds.Width.ToString). _
                 Replace("[screeny]", Screen.AllScreens(x).Bounds.Height - 50). _
@@ -98,14 +98,14 @@ Private Sub GenerateCode(ByVal withquote As Boolean)
         For x = 0 To Screen.AllScreens.Length - 1 Step 1
             If chkExtendedDesktop.Checked Then
                 Code += CodeTemplate.Replace("[quote]", txtQuote.Text). _
-                Replace("[image]", CurDir() & "\Backgrounds\" & Lists(0) & "\" & _
+                Replace("[image]", CurDir() & "\Backgrounds\" & TypeWords(0) & "\" & _
                                         cboCustom.Text). _
                 Replace("[screenx]", Screen.AllScreens(x).Bounds.Width.ToString). _
                 Replace("[screeny]", Screen.AllScreens(x).Bounds.Height - 50). _
                 Replace("[optional]", "<br />")
             Else
                 Code += CodeTemplate.Replace("[quote]", txtQuote.Text). _
-                Replace("[image]", CurDir() & "\Backgrounds\" & Lists(0) & "\" & _
+                Replace("[image]", CurDir() & "\Backgrounds\" & TypeWords(0) & "\" & _
                                         cboCustom.Text). _
                 Replace("[screenx]", Screen.AllScreens(x).Bounds.Width.ToString). _
                 Replace("[screeny]", Screen.AllScreens(x).Bounds.Height - 50). _
